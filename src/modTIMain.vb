@@ -1314,6 +1314,24 @@ exit1:
     End Function
 
     ''' <summary>
+    ''' Shows a folder picker that starts at gsDataDirectory. On OK the chosen folder becomes
+    ''' gsDataDirectory, where fSaveData writes plots and the file dialogs start, and is shown in
+    ''' txtDataPath; it returns True. Cancel leaves both unchanged and returns False.
+    ''' </summary>
+    Public Function fGetDataPath() As Boolean
+        ' Routine to choose the folder where plots are saved
+        Dim FD As FolderBrowserDialog = New FolderBrowserDialog()
+        fGetDataPath = False
+        If Directory.Exists(gsDataDirectory) Then FD.SelectedPath = gsDataDirectory
+
+        If FD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            gsDataDirectory = FD.SelectedPath
+            frmTransIn.txtDataPath.Text = gsDataDirectory
+            fGetDataPath = True
+        End If
+    End Function
+
+    ''' <summary>
     ''' Lets the user pick a .plt file, clears all entry fields outside the setup tab and the grid,
     ''' then loads the file with fLoadCSVData. A failed load leaves the form cleared. On success the
     ''' folder of the file becomes gsDataDirectory, so "...\Plots\A1_T3.plt" sets "...\Plots".
