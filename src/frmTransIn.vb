@@ -20,6 +20,7 @@ Public Class frmTransIn
         ' The canopy-position list stays hidden until the CP column header is clicked. It hides
         ' itself again once a value is picked or it loses focus.
         cboCanopyPos.Visible = False
+        Call fLoadCanopyPosValues()
 
         lblVersion.Text = "10.1.0"
 
