@@ -37,6 +37,7 @@ Partial Class frmTransIn
         Me.mnuSetDataPath = New System.Windows.Forms.MenuItem
         Me.MenuUtilities = New System.Windows.Forms.MenuItem
         Me.menuUtil_PlotSpecies = New System.Windows.Forms.MenuItem
+        Me.menuUtil_FuelProfiles = New System.Windows.Forms.MenuItem
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.tabSetup = New System.Windows.Forms.TabPage
         Me.chkReminders = New System.Windows.Forms.CheckBox
@@ -228,13 +229,18 @@ Partial Class frmTransIn
         'MenuUtilities
         '
         Me.MenuUtilities.Index = 1
-        Me.MenuUtilities.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuUtil_PlotSpecies})
+        Me.MenuUtilities.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuUtil_PlotSpecies, Me.menuUtil_FuelProfiles})
         Me.MenuUtilities.Text = "Utilities"
         '
         'menuUtil_PlotSpecies
         '
         Me.menuUtil_PlotSpecies.Index = 0
         Me.menuUtil_PlotSpecies.Text = "Species List"
+        '
+        'menuUtil_FuelProfiles
+        '
+        Me.menuUtil_FuelProfiles.Index = 1
+        Me.menuUtil_FuelProfiles.Text = "Fuel Profiles"
         '
         'TabControl
         '
@@ -1319,6 +1325,7 @@ Partial Class frmTransIn
     Friend WithEvents lblIXVAROCopyright As System.Windows.Forms.Label
     Friend WithEvents MenuUtilities As System.Windows.Forms.MenuItem
     Friend WithEvents menuUtil_PlotSpecies As System.Windows.Forms.MenuItem
+    Friend WithEvents menuUtil_FuelProfiles As System.Windows.Forms.MenuItem
     Friend WithEvents cmInsertHere As System.Windows.Forms.MenuItem
     Friend WithEvents cmdEditPlot As System.Windows.Forms.Button
     Friend WithEvents cmdClearRow As System.Windows.Forms.Button

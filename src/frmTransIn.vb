@@ -329,6 +329,11 @@ Public Class frmTransIn
         frmSpList.Show()
 
     End Sub
+
+    Private Sub menuUtil_FuelProfiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuUtil_FuelProfiles.Click
+        Call fAddFireProfiles()
+
+    End Sub
     Private Sub MenuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_About.Click
         frmAbout.Show()
     End Sub
