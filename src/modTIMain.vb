@@ -1358,7 +1358,7 @@ exit1:
                     MsgBox("Plot Data Loaded for Editing...", MsgBoxStyle.OkOnly, "TransIn")
                     frmTransIn.txtEditFile.Text = sPlotFileName
                     ' Save last directory and load into settings file.
-                    gsDataDirectory = Left(sPlotFileName, sPlotFileName.LastIndexOf("\"))
+                    gsDataDirectory = Path.GetDirectoryName(sPlotFileName)
                     frmTransIn.txtDataPath.Text = gsDataDirectory
                     fStartPlotEditing = True
                 Else
