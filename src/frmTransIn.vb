@@ -242,7 +242,7 @@ Public Class frmTransIn
 
                     cmdRowEnter.Text = "E"
                     cmdRowEnter.BackColor = Color.HotPink
-                    gEditRow = grdTransect.SelectedIndices.Item(0)
+                    gEditRow = insertHere
 
                 Else
                     MsgBox("Insert Error", , "TransIn Error")
