@@ -799,7 +799,6 @@ Module modTIMain
                         MsgBox("Crown Diameter Out of Range: " & iMinCD & "-" & iMaxCD, MsgBoxStyle.OkOnly, "TransIn Error")
                     End If
             End Select
-            fValCrownDiameter = True
         Else        'Msgbox to indicate non number
             MsgBox("Non-number Crown Diameter/Freq: " & sInputValue, MsgBoxStyle.OkOnly, "TransIn Error")
             fValCrownDiameter = False
@@ -991,7 +990,6 @@ exit1:
                         MsgBox("Height Out of Range: " & iMinHT & "-" & iMaxHT, MsgBoxStyle.OkOnly, "TransIn Error")
                     End If
             End Select
-            fValHeight = True
         Else        'Msgbox to indicate non number
             MsgBox("Non-number Height: " & sInputValue, MsgBoxStyle.OkOnly, "TransIn Error")
             fValHeight = False
