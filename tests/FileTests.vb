@@ -104,7 +104,7 @@ Public Class FileTests
                    gsDataDirectory = other
                    Ui.Main.cmdEditPlot.PerformClick()
                    Assert.Equal({"zzt4", "t1", "12", "windy"}, {Ui.Main.txtPlotID.Text, Ui.Main.txtGPSTarget.Text, Ui.Main.cboInterval.Text, Ui.Main.txtComment.Text})
-                   Assert.Equal({"1,PIPO,20,5,1,15", "2,FWD,10,0,6,"}, Ui.Main.grdTransect.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray())
+                   Assert.Equal({"1,PIPO,20,5,1,15", "2,FWD,10,0,6,"}, Ui.Rows())
                    Assert.Equal(plot, Ui.Main.txtEditFile.Text)
                    Assert.Equal(Dir, gsDataDirectory)
                    Assert.Equal(Dir, Ui.Main.txtDataPath.Text)

@@ -20,10 +20,6 @@ Public Class GridTests
         Ui.Main.chkValidation.Checked = True
     End Sub
 
-    Private Shared Function Rows() As String()
-        Return Ui.Main.grdTransect.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
-    End Function
-
     Private Shared Function Boxes() As String
         Return String.Join(",", {Ui.Main.txtEntryPNT.Text, Ui.Main.txtEntrySP.Text, Ui.Main.txtEntryDBH.Text, Ui.Main.txtEntryCD.Text, Ui.Main.txtEntryCP.Text, Ui.Main.txtEntryHght.Text})
     End Function
@@ -46,7 +42,7 @@ Public Class GridTests
                               Ui.Main.cmdRowEnter.PerformClick()
                               Entry("3", "FWD", "25", "x", "6", "")
                               Ui.Main.cmdRowEnter.PerformClick()
-                              Assert.Equal({"2,pipo,20,5,1,15", "2,QUAL,30,4,2,12"}, Rows())
+                              Assert.Equal({"2,pipo,20,5,1,15", "2,QUAL,30,4,2,12"}, Ui.Rows())
                               Assert.True(Ui.Main.grdTransect.Items(1).Selected)
                           End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok)
         Assert.Equal({"Take the photo", "Invalid DBH/Size for FWD:25"}, seen.ToArray())
@@ -65,7 +61,7 @@ Public Class GridTests
                    Ui.Main.cmEdit.PerformClick()
                    Ui.Main.txtEntryHght.Text = "18"
                    SelectOnly(1)
-                   Assert.Equal({"1,PIPO,33,5,1,18", "2,QUAL,30,4,2,12"}, Rows())
+                   Assert.Equal({"1,PIPO,33,5,1,18", "2,QUAL,30,4,2,12"}, Ui.Rows())
                    Assert.Equal("2,QUAL,30,4,2,12", Boxes())
                End Sub)
     End Sub
@@ -76,11 +72,11 @@ Public Class GridTests
                    AddRows({"1", "PIPO", "20", "5", "1", "15"}, {"2", "QUAL", "30", "4", "2", "12"})
                    SelectOnly(0)
                    Ui.Main.cmInsertHere.PerformClick()
-                   Assert.Equal({"1,PIPO,20,5,1,15", "1,,,,,", "2,QUAL,30,4,2,12"}, Rows())
+                   Assert.Equal({"1,PIPO,20,5,1,15", "1,,,,,", "2,QUAL,30,4,2,12"}, Ui.Rows())
                    Assert.Equal("E", Ui.Main.cmdRowEnter.Text)
                    Entry("1", "QUAL", "8", "2", "3", "4")
                    Ui.Main.cmdRowEnter.PerformClick()
-                   Assert.Equal({"1,PIPO,20,5,1,15", "1,QUAL,8,2,3,4", "2,QUAL,30,4,2,12"}, Rows())
+                   Assert.Equal({"1,PIPO,20,5,1,15", "1,QUAL,8,2,3,4", "2,QUAL,30,4,2,12"}, Ui.Rows())
                End Sub, MsgBoxResult.Ok)
     End Sub
 
@@ -90,7 +86,7 @@ Public Class GridTests
                               AddRows({"1", "PIPO", "20", "5", "1", "15"}, {"2", "QUAL", "30", "4", "2", "12"})
                               SelectOnly(0)
                               Ui.Main.cmDelete.PerformClick()
-                              Assert.Equal({"2,QUAL,30,4,2,12"}, Rows())
+                              Assert.Equal({"2,QUAL,30,4,2,12"}, Ui.Rows())
                               Ui.Main.grdTransect.Items(0).Selected = False
                               Ui.Main.cmDelete.PerformClick()
                               Ui.Main.cmInsertHere.PerformClick()
@@ -150,7 +146,7 @@ Public Class GridTests
                    Ui.Main.menuUtil_FuelProfiles.PerformClick()
                    Assert.Equal(1, Ui.Main.grdTransect.Items.Count)
                    Ui.Main.menuUtil_FuelProfiles.PerformClick()
-                   Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6", "13,FWD,10,0,6", "13,FWD,100,0,6", "13,CWD,,0,7", "13,PRO,,0,8"}, Rows())
+                   Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6", "13,FWD,10,0,6", "13,FWD,100,0,6", "13,CWD,,0,7", "13,PRO,,0,8"}, Ui.Rows())
                End Sub, MsgBoxResult.No, MsgBoxResult.Yes)
     End Sub
 End Class

@@ -46,6 +46,11 @@ Friend Module Ui
         Return seen
     End Function
 
+    ''' <summary>The rows of the main form's grid, each as its columns joined by commas.</summary>
+    Friend Function Rows() As String()
+        Return Main.grdTransect.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
+    End Function
+
     ''' <summary>Raises a control's event as the control itself does, through its On... method.</summary>
     Friend Sub Raise(target As Control, onMethod As String, args As EventArgs)
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
