@@ -59,8 +59,8 @@ Friend Module Ui
 
     ''' <summary>A new empty folder under the home folder, where the folder dialog can reach it.</summary>
     Friend Function NewFolder() As String
-        Dim root As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "TIAppTests")
-        Return Directory.CreateDirectory(Path.Combine(root, Guid.NewGuid().ToString("N"))).FullName
+        Dim home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        Return Directory.CreateDirectory(Path.Combine(home, "TIAppTest-" & Guid.NewGuid().ToString("N"))).FullName
     End Function
 
     ''' <summary>Writes the lines to a file of the folder and returns its path.</summary>
