@@ -1039,6 +1039,7 @@ Partial Class frmTransIn
         Me.grdTransect.Font = New System.Drawing.Font("Tahoma", 8.0!)
         Me.grdTransect.FullRowSelect = True
         Me.grdTransect.Location = New System.Drawing.Point(3, 22)
+        Me.grdTransect.MultiSelect = False
         Me.grdTransect.Name = "grdTransect"
         Me.grdTransect.Size = New System.Drawing.Size(261, 191)
         Me.grdTransect.TabIndex = 6

@@ -208,8 +208,8 @@ Public Class frmTransIn
         Dim lviTrns As ListViewItem
         Dim lci As System.Windows.Forms.ListView.SelectedIndexCollection = grdTransect.SelectedIndices
 
-        ' Delete acts only when exactly one row is selected. With none or several selected, the
-        ' user gets the "not selected" message.
+        ' Delete acts only when a row is selected (the grid allows one at a time). With none
+        ' selected, the user gets the "not selected" message.
         If lci.Count = 1 Then
             If MsgBox("Delete Selected Item?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                 lviTrns = grdTransect.Items.Item(lci.Item(0))

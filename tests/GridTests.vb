@@ -40,10 +40,11 @@ Public Class GridTests
                               Ui.Main.cmdRowEnter.PerformClick()
                               Entry("2", "QUAL", "30", "4", "2", "12")
                               Ui.Main.cmdRowEnter.PerformClick()
+                              Assert.Equal({1}, Ui.Main.grdTransect.SelectedIndices.Cast(Of Integer).ToArray())
+                              Assert.Equal("2,QUAL,30,4,2,12", Boxes())
                               Entry("3", "FWD", "25", "x", "6", "")
                               Ui.Main.cmdRowEnter.PerformClick()
                               Assert.Equal({"2,pipo,20,5,1,15", "2,QUAL,30,4,2,12"}, Ui.Rows())
-                              Assert.True(Ui.Main.grdTransect.Items(1).Selected)
                           End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok)
         Assert.Equal({"Take the photo", "Invalid DBH/Size for FWD:25"}, seen.ToArray())
     End Sub
