@@ -478,6 +478,7 @@ Module modTIMain
             newItem.SubItems.Add("1")
             newItem.SubItems.Add("0")
             newItem.SubItems.Add("6")
+            newItem.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(newItem)
             'Add FWD 10
             newItem = New ListViewItem(sNewPoint)
@@ -485,6 +486,7 @@ Module modTIMain
             newItem.SubItems.Add("10")
             newItem.SubItems.Add("0")
             newItem.SubItems.Add("6")
+            newItem.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(newItem)
             'Add FWD 100
             newItem = New ListViewItem(sNewPoint)
@@ -492,6 +494,7 @@ Module modTIMain
             newItem.SubItems.Add("100")
             newItem.SubItems.Add("0")
             newItem.SubItems.Add("6")
+            newItem.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(newItem)
             'Add CWD flow
             newItem = New ListViewItem(sNewPoint)
@@ -499,6 +502,7 @@ Module modTIMain
             newItem.SubItems.Add("")
             newItem.SubItems.Add("0")
             newItem.SubItems.Add("7")
+            newItem.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(newItem)
             'Add PRO
             newItem = New ListViewItem(sNewPoint)
@@ -506,6 +510,7 @@ Module modTIMain
             newItem.SubItems.Add("")
             newItem.SubItems.Add("0")
             newItem.SubItems.Add("8")
+            newItem.SubItems.Add("")
             frmTransIn.grdTransect.Items.Add(newItem)
             fAddFireProfiles = True
         End If

@@ -147,7 +147,9 @@ Public Class GridTests
                    Ui.Main.menuUtil_FuelProfiles.PerformClick()
                    Assert.Equal(1, Ui.Main.grdTransect.Items.Count)
                    Ui.Main.menuUtil_FuelProfiles.PerformClick()
-                   Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6", "13,FWD,10,0,6", "13,FWD,100,0,6", "13,CWD,,0,7", "13,PRO,,0,8"}, Ui.Rows())
+                   Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6,", "13,FWD,10,0,6,", "13,FWD,100,0,6,", "13,CWD,,0,7,", "13,PRO,,0,8,"}, Ui.Rows())
+                   SelectOnly(4)
+                   Assert.Equal("13,CWD,,0,7,", Boxes())
                End Sub, MsgBoxResult.No, MsgBoxResult.Yes)
     End Sub
 End Class
