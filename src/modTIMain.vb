@@ -744,8 +744,8 @@ Module modTIMain
                     ' Check if the Code For Barren is FWD, if so, This allows designation of FWD as California or Pacific Northwest
                     If Trim(sSpCode) = "FWD" Then
                         ' A species with model "B" and abbreviation "FWD" passes with "10" and
-                        ' fails with "25"; these are the same three sizes fAddFireProfiles writes.
-                        If CInt(sInputValue) = 100 Or CInt(sInputValue) = 10 Or CInt(sInputValue) = 1 Then
+                        ' fails with "25" or blank; these are the same three sizes fAddFireProfiles writes.
+                        If Val(sInputValue) = 100 Or Val(sInputValue) = 10 Or Val(sInputValue) = 1 Then
                             fValDBH = True
                         Else
                             fValDBH = False

@@ -41,12 +41,13 @@ Public Class RuleTests
         Dim seen = Ui.Run(Sub()
                               Assert.True(fValDBH("10", 10, 0, 300))
                               Assert.False(fValDBH("25", 10, 0, 300))
+                              Assert.False(fValDBH("", 10, 0, 300))
                               Assert.True(fValDBH("25", 11, 0, 300))
                               Assert.False(fValDBH("", 1, 0, 300))
                               Assert.True(fValDBH("", 20, 0, 300))
                               Assert.False(fValDBH("abc", 20, 0, 300))
-                          End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok)
-        Assert.Equal({"Invalid DBH/Size for FWD:25", "Blank or Non-Numeric DBH Value: ", "DBH Value Blank or Not in Range: 0-300", "Invalid Text in DBH Field: abc"}, seen.ToArray())
+                          End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok)
+        Assert.Equal({"Invalid DBH/Size for FWD:25", "Invalid DBH/Size for FWD:", "Blank or Non-Numeric DBH Value: ", "DBH Value Blank or Not in Range: 0-300", "Invalid Text in DBH Field: abc"}, seen.ToArray())
     End Sub
 
     <Fact>
