@@ -1,28 +1,15 @@
 Public Class GridTests
     Inherits UiTest
 
-    ''' <summary>Types a row into the six entry boxes of the Trnsct tab.</summary>
-    Private Shared Sub Entry(ParamArray values() As String)
-        Ui.Main.TabControl.SelectedTab = Ui.Main.tabTransect
-        Dim boxes = {Ui.Main.txtEntryPNT, Ui.Main.txtEntrySP, Ui.Main.txtEntryDBH, Ui.Main.txtEntryCD, Ui.Main.txtEntryCP, Ui.Main.txtEntryHght}
-        For i As Integer = 0 To 5
-            boxes(i).Text = values(i)
-        Next
-    End Sub
-
     ''' <summary>Enters rows through the "+" button with validation off.</summary>
     Private Shared Sub AddRows(ParamArray rows()() As String)
         Ui.Main.chkValidation.Checked = False
         For Each row In rows
-            Entry(row)
+            Ui.Entry(row)
             Ui.Main.cmdRowEnter.PerformClick()
         Next
         Ui.Main.chkValidation.Checked = True
     End Sub
-
-    Private Shared Function Boxes() As String
-        Return String.Join(",", {Ui.Main.txtEntryPNT.Text, Ui.Main.txtEntrySP.Text, Ui.Main.txtEntryDBH.Text, Ui.Main.txtEntryCD.Text, Ui.Main.txtEntryCP.Text, Ui.Main.txtEntryHght.Text})
-    End Function
 
     Private Shared Sub SelectOnly(index As Integer)
         For Each item As ListViewItem In Ui.Main.grdTransect.Items
@@ -36,13 +23,13 @@ Public Class GridTests
         Ui.LoadSpecies(Dir)
         Dim seen = Ui.Run(Sub()
                               gsPointFlagArray(2) = "Take the photo"
-                              Entry("2", "pipo", "20", "5", "1", "15")
+                              Ui.Entry("2", "pipo", "20", "5", "1", "15")
                               Ui.Main.cmdRowEnter.PerformClick()
-                              Entry("2", "QUAL", "30", "4", "2", "12")
+                              Ui.Entry("2", "QUAL", "30", "4", "2", "12")
                               Ui.Main.cmdRowEnter.PerformClick()
                               Assert.Equal({1}, Ui.Main.grdTransect.SelectedIndices.Cast(Of Integer).ToArray())
-                              Assert.Equal("2,QUAL,30,4,2,12", Boxes())
-                              Entry("3", "FWD", "25", "x", "6", "")
+                              Assert.Equal("2,QUAL,30,4,2,12", Ui.Boxes())
+                              Ui.Entry("3", "FWD", "25", "x", "6", "")
                               Ui.Main.cmdRowEnter.PerformClick()
                               Assert.Equal({"2,pipo,20,5,1,15", "2,QUAL,30,4,2,12"}, Ui.Rows())
                           End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok)
@@ -63,7 +50,7 @@ Public Class GridTests
                    Ui.Main.txtEntryHght.Text = "18"
                    SelectOnly(1)
                    Assert.Equal({"1,PIPO,33,5,1,18", "2,QUAL,30,4,2,12"}, Ui.Rows())
-                   Assert.Equal("2,QUAL,30,4,2,12", Boxes())
+                   Assert.Equal("2,QUAL,30,4,2,12", Ui.Boxes())
                End Sub)
     End Sub
 
@@ -75,7 +62,7 @@ Public Class GridTests
                    Ui.Main.cmInsertHere.PerformClick()
                    Assert.Equal({"1,PIPO,20,5,1,15", "1,,,,,", "2,QUAL,30,4,2,12"}, Ui.Rows())
                    Assert.Equal("E", Ui.Main.cmdRowEnter.Text)
-                   Entry("1", "QUAL", "8", "2", "3", "4")
+                   Ui.Entry("1", "QUAL", "8", "2", "3", "4")
                    Ui.Main.cmdRowEnter.PerformClick()
                    Assert.Equal({"1,PIPO,20,5,1,15", "1,QUAL,8,2,3,4", "2,QUAL,30,4,2,12"}, Ui.Rows())
                End Sub, MsgBoxResult.Ok)
@@ -98,7 +85,7 @@ Public Class GridTests
     <Fact>
     Public Sub HeaderClicksStepPointOpenPlotSpeciesAndCanopyList()
         Ui.Run(Sub()
-                   Entry("7", "", "", "", "", "")
+                   Ui.Entry("7", "", "", "", "", "")
                    Ui.Raise(Ui.Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(0))
                    Assert.Equal("8", Ui.Main.txtEntryPNT.Text)
                    Ui.Raise(Ui.Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(1))
@@ -149,7 +136,7 @@ Public Class GridTests
                    Ui.Main.menuUtil_FuelProfiles.PerformClick()
                    Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6,", "13,FWD,10,0,6,", "13,FWD,100,0,6,", "13,CWD,,0,7,", "13,PRO,,0,8,"}, Ui.Rows())
                    SelectOnly(4)
-                   Assert.Equal("13,CWD,,0,7,", Boxes())
+                   Assert.Equal("13,CWD,,0,7,", Ui.Boxes())
                End Sub, MsgBoxResult.No, MsgBoxResult.Yes)
     End Sub
 End Class

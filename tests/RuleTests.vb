@@ -161,16 +161,12 @@ Public Class RuleTests
     <Fact>
     Public Sub EntryBoxesClearMoveAndSkipChecksWhenValidationOff()
         Ui.Run(Sub()
-                   Ui.Main.TabControl.SelectedTab = Ui.Main.tabTransect
                    Ui.Main.chkValidation.Checked = False
-                   Dim boxes = {Ui.Main.txtEntryPNT, Ui.Main.txtEntrySP, Ui.Main.txtEntryDBH, Ui.Main.txtEntryCD, Ui.Main.txtEntryCP, Ui.Main.txtEntryHght}
-                   For Each box In boxes
-                       box.Text = "x"
-                   Next
+                   Ui.Entry("x", "x", "x", "x", "x", "x")
                    Ui.Main.cmdRowEnter.PerformClick()
                    Assert.Equal(1, Ui.Main.grdTransect.Items.Count)
                    Ui.Main.cmdClearRow.PerformClick()
-                   Assert.Equal({"x", "", "", "", "", "x"}, boxes.Select(Function(b) b.Text).ToArray())
+                   Assert.Equal("x,,,,,x", Ui.Boxes())
                    Ui.Main.txtEntrySP.Select()
                    Ui.Raise(Ui.Main.txtEntrySP, "OnKeyUp", New KeyEventArgs(Keys.Right))
                    Assert.Same(Ui.Main.txtEntryDBH, Ui.Main.ActiveControl)

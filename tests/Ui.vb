@@ -51,6 +51,24 @@ Friend Module Ui
         Return Main.grdTransect.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(",", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
     End Function
 
+    ''' <summary>The six entry boxes of the Trnsct tab, in grid order.</summary>
+    Private Function EntryBoxes() As TextBox()
+        Return {Main.txtEntryPNT, Main.txtEntrySP, Main.txtEntryDBH, Main.txtEntryCD, Main.txtEntryCP, Main.txtEntryHght}
+    End Function
+
+    ''' <summary>Types a row into the six entry boxes of the Trnsct tab.</summary>
+    Friend Sub Entry(ParamArray values() As String)
+        Main.TabControl.SelectedTab = Main.tabTransect
+        For i As Integer = 0 To 5
+            EntryBoxes()(i).Text = values(i)
+        Next
+    End Sub
+
+    ''' <summary>The entry boxes' texts joined by commas.</summary>
+    Friend Function Boxes() As String
+        Return String.Join(",", EntryBoxes().Select(Function(b) b.Text))
+    End Function
+
     ''' <summary>Raises a control's event as the control itself does, through its On... method.</summary>
     Friend Sub Raise(target As Control, onMethod As String, args As EventArgs)
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public,
