@@ -18,10 +18,10 @@ Public Class frmPlotSpList
         With frmTransIn.grdTransect.Items
             'incoming items in the listview are from the cbe and pff files
             'wsp files do not populate the listview
+            'rebuild the list everytime this is activated because items change during a session.
+            lstPlotSpecies.Items.Clear()
+            'get rid of existing list
             If .Count > 0 Then
-                'rebuild the list everytime this is activated because items change during a session.
-                lstPlotSpecies.Items.Clear()
-                'get rid of existing list
                 Dim saPlotSpecies(.Count) As String
                 'size the array
                 For intPtr = 0 To .Count - 1 'base 0

@@ -5,7 +5,8 @@ Option Explicit On
 ''' One form owns the whole entry screen. Grid edits go through a two-mode "+" button:
 ''' cmdRowEnter.Text equal to "E" means the entry boxes are replacing row gEditRow, and any other
 ''' text means they are appended as a new row. cmEdit_Click and cmInsertHere_Click enter that mode.
-''' cmdRowEnter_Click and grdTransect_SelectedIndexChanged leave it.
+''' cmdRowEnter_Click (once the entry passes) and grdTransect_SelectedIndexChanged leave it, and
+''' so do deleting the row, New Plot and Edit Plot.
 ''' </summary>
 Public Class frmTransIn
 
@@ -39,9 +40,9 @@ Public Class frmTransIn
         Select Case e.Column
             Case 0
                 'Point
-                If txtEntryPNT.Text <> "" Then
+                If IsNumeric(txtEntryPNT.Text) Then
                     ' Clicking the Pnt header steps the point number on by one, so "7" becomes 8.
-                    ' The text must be numeric for CInt to convert it. An empty box is left alone.
+                    ' An empty or non-numeric box is left alone.
                     txtEntryPNT.Text = CInt(txtEntryPNT.Text) + 1
                 End If
             Case 1
@@ -106,11 +107,12 @@ Public Class frmTransIn
 
         If cmdRowEnter.Text = "E" Then
             '   EDIT TRANSECT DATA
-            cmdRowEnter.Text = "+"
-            cmdRowEnter.BackColor = Color.PowderBlue
-
             'validate data
             If fValidateTransect() Then
+                ' Edit mode is left only once the entry passes, so a refused entry can be mended
+                ' and entered again into the same row.
+                cmdRowEnter.Text = "+"
+                cmdRowEnter.BackColor = Color.PowderBlue
                 ' gEditRow is reset to -1 only after a successful replace. A failed replace keeps
                 ' the old index.
                 If fReplaceRow(gEditRow) Then 'edit the transect grid
@@ -214,6 +216,10 @@ Public Class frmTransIn
             If MsgBox("Delete Selected Item?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
                 lviTrns = grdTransect.Items.Item(lci.Item(0))
                 grdTransect.Items.Remove(lviTrns)
+                ' The row being edited is the selected one, so deleting it ends the edit.
+                cmdRowEnter.Text = "+"
+                cmdRowEnter.BackColor = Color.PowderBlue
+                gEditRow = -1
 
             End If
         Else
@@ -310,6 +316,9 @@ Public Class frmTransIn
             'clear the textboxes and the grid
             modTIMain.subClearTextBoxes(Me)
             grdTransect.Items.Clear()
+            cmdRowEnter.Text = "+"
+            cmdRowEnter.BackColor = Color.PowderBlue
+            gEditRow = -1
 
         End If
 

@@ -153,11 +153,11 @@ Module modTIMain
                             sSpeciesGroup = Mid(sRec, 6, 15).Trim
                             gsaSpeciesGroup(gsaSpeciesGroup.Length - 1) = sSpeciesGroup
                             ReDim Preserve gsaSpeciesGroup(gsaSpeciesGroup.Length)
-                        Else           'Assume that this is a species
+                        ElseIf IsNumeric(Left(sRec, 4)) Then           'Assume that this is a species
                             ' Fixed columns: characters 1-4 hold the code, 6-20 the scientific
                             ' name (kept untrimmed), 21-26 the abbreviation and 28-29 the model
                             ' code. A record whose first four characters are "0042" fills column
-                            ' 42.
+                            ' 42. A line without a numeric code, such as a blank one, is skipped.
                             iCodeNum = CShort(Left(sRec, 4))
                             sScientificName = Mid(sRec, 6, 15)
                             sAbbrev = Trim(Mid(sRec, 21, 6))
@@ -281,14 +281,14 @@ Module modTIMain
                                 If IsNumeric(sInpoint) Then
                                     ' Int truncates a decimal point number, so "12.7" becomes 12.
                                     iPointNum = CInt(Int(sInpoint))
-                                End If
-                                ' Point numbers above the current upper bound grow the array; 150
-                                ' makes 150 the new upper bound.
-                                If iPointNum <= UBound(gsPointFlagArray) Then
-                                    gsPointFlagArray(iPointNum) = sCaption
-                                Else
-                                    ReDim Preserve gsPointFlagArray(iPointNum)
-                                    gsPointFlagArray(iPointNum) = sCaption
+                                    ' Point numbers above the current upper bound grow the array;
+                                    ' 150 makes 150 the new upper bound.
+                                    If iPointNum <= UBound(gsPointFlagArray) Then
+                                        gsPointFlagArray(iPointNum) = sCaption
+                                    Else
+                                        ReDim Preserve gsPointFlagArray(iPointNum)
+                                        gsPointFlagArray(iPointNum) = sCaption
+                                    End If
                                 End If
 
                             ' Format ":field,<control
@@ -464,8 +464,9 @@ Module modTIMain
             newItem = itmColl(itmColl.Count - 1)
             sNewPoint = newItem.SubItems(0).Text
             ' The next point is one more than the point of the last grid row: a last point of "12"
-            ' gives "13". Str puts a leading space before positive numbers, which Trim removes.
-            sNewPoint = Trim(Str(CInt(sNewPoint) + 1))
+            ' gives "13", and a blank one gives "1". Str puts a leading space before positive
+            ' numbers, which Trim removes.
+            sNewPoint = Trim(Str(Val(sNewPoint) + 1))
         Else
             ' An empty grid starts the profile at point 1.
             sNewPoint = "1"
@@ -597,7 +598,7 @@ Module modTIMain
         fValPoint = False
         Dim iInpoint As Integer
 
-        If RegexObj.IsMatch(sPointNum) = True Then
+        If RegexObj.IsMatch(sPointNum) = True AndAlso IsNumeric(sPointNum) Then
             iInpoint = CInt(sPointNum)
             ' The point-count combo overrides the maximum only when it holds text, and that text
             ' has to be a whole number.
@@ -664,7 +665,7 @@ Module modTIMain
         Dim iSpcode As Integer
         Dim RegexObj As New Regex(gsRegExNumPattern)
 
-        If RegexObj.IsMatch(sInputValue) = True Then
+        If RegexObj.IsMatch(sInputValue) = True AndAlso IsNumeric(sInputValue) Then
             ' Check that number is in correct range
             iSpcode = CInt(sInputValue)
             If gbSpeciesLoaded = True Then
@@ -829,9 +830,9 @@ Module modTIMain
         fValCrownPosition = False
 
         Dim RegexObj As New Regex(gsRegExNumPattern)
-        If RegexObj.IsMatch(sInputValue) = True Then
-            ' Blank input has already failed the pattern test, so the CInt here always receives
-            ' pattern-matching text.
+        If RegexObj.IsMatch(sInputValue) = True AndAlso IsNumeric(sInputValue) Then
+            ' Blank input, and text such as "-" that only looks like a number, has already failed
+            ' here, so the CInt always receives a number.
             sml = Math.Abs(CInt(sInputValue))
             If gbSpeciesLoaded = True And sSpeciesIdx >= 0 Then
                 sCat = Trim(gsaSpecies(2, sSpeciesIdx))
@@ -1182,7 +1183,8 @@ exit1:
     ''' <summary>
     ''' Rebuilds the species tree as a root "Species" node with one child per entry of
     ''' gsaSpeciesGroup, in the same order. Each species with a scientific name goes under the group
-    ''' node whose position equals the index of its group name in gsaSpeciesGroup. The node Tag
+    ''' node whose position equals the index of its group name in gsaSpeciesGroup, or under the
+    ''' root when that group has no node. The node Tag
     ''' keeps the species code, so a selected node can be mapped back to gsaSpecies. The build needs
     ''' the species array to extend past column 0.
     ''' </summary>
@@ -1213,16 +1215,19 @@ exit1:
                     sGroupName = gsaSpecies(3, j)
                     objChild = New TreeNode(sItemName)
                     objChild.Tag = j            'Put index into item info
-                    objParent.Nodes.Item(Array.IndexOf(gsaSpeciesGroup, sGroupName)).Nodes.Add(objChild)
+                    ' Species read before the first group line keep the default group "Species",
+                    ' which has no group node when the file has groups; they go under the root.
+                    If Array.IndexOf(gsaSpeciesGroup, sGroupName) = -1 Then objParent.Nodes.Add(objChild) Else objParent.Nodes.Item(Array.IndexOf(gsaSpeciesGroup, sGroupName)).Nodes.Add(objChild)
                 End If
             Next
             'Add item to the treeview
             frmSpList.trvSpecies.Nodes.Add(objParent)
             frmSpList.trvSpecies.EndUpdate()
             fLoadSpeciesViewer2 = True
-            ' The species count shown is the upper bound of the code range, so it reads 500
+            ' The group count leaves out species put straight under the root. The species count
+            ' shown is the upper bound of the code range, so it reads 500
             ' whenever no code is larger, whatever the number of records read.
-            MsgBox("Loaded " & objParent.Nodes.Count & " Groups and " & UBound(gsaSpecies, 2) & "Species", MsgBoxStyle.OkOnly, "TransIn: Message")
+            MsgBox("Loaded " & gsaSpeciesGroup.Length & " Groups and " & UBound(gsaSpecies, 2) & "Species", MsgBoxStyle.OkOnly, "TransIn: Message")
         Else
             fLoadSpeciesViewer2 = False
             MsgBox("No Species Codes Loaded into Help - Parameter File Error", MsgBoxStyle.OkOnly, "TransIn: Warning")
@@ -1356,6 +1361,9 @@ exit1:
                 subClearTextBoxes(frmTransIn)
                 'Clear Transect Grid
                 frmTransIn.grdTransect.Items.Clear()
+                frmTransIn.cmdRowEnter.Text = "+"
+                frmTransIn.cmdRowEnter.BackColor = Color.PowderBlue
+                gEditRow = -1
                 sPlotFileName = FD.FileName
                 If fLoadCSVData(sPlotFileName) Then
                     MsgBox("Plot Data Loaded for Editing...", MsgBoxStyle.OkOnly, "TransIn")
@@ -1636,7 +1644,7 @@ exit1:
                     sCSArray(i) = Item.SubItems(i).Text
 
                     'If line is blank - then warn before trying to save
-                    If Trim(sValue) = ",,,," Then
+                    If Trim(sValue) = ",,,,," Then
                         If MsgBox("Missing Data at:" & vbCrLf & " : " & sCSArray(0) & " : " & sCSArray(0) & vbCrLf & "Do You Want to Continue Saving Records?", MsgBoxStyle.YesNo, "Transect Error") = MsgBoxResult.No Then
                             Item.Selected = True
                             fSaveCSVData = False

@@ -43,6 +43,9 @@ Public Class GridTests
                    SelectOnly(0)
                    Ui.Main.cmEdit.PerformClick()
                    Assert.Equal("E", Ui.Main.cmdRowEnter.Text)
+                   Ui.Main.txtEntryDBH.Text = "x"
+                   Ui.Main.cmdRowEnter.PerformClick()
+                   Assert.Equal("E", Ui.Main.cmdRowEnter.Text)
                    Ui.Main.txtEntryDBH.Text = "33"
                    Ui.Main.cmdRowEnter.PerformClick()
                    Assert.Equal("+", Ui.Main.cmdRowEnter.Text)
@@ -51,7 +54,7 @@ Public Class GridTests
                    SelectOnly(1)
                    Assert.Equal({"1,PIPO,33,5,1,18", "2,QUAL,30,4,2,12"}, Ui.Rows())
                    Assert.Equal("2,QUAL,30,4,2,12", Ui.Boxes())
-               End Sub)
+               End Sub, MsgBoxResult.Ok)
     End Sub
 
     <Fact>
@@ -73,11 +76,15 @@ Public Class GridTests
         Dim seen = Ui.Run(Sub()
                               AddRows({"1", "PIPO", "20", "5", "1", "15"}, {"2", "QUAL", "30", "4", "2", "12"})
                               SelectOnly(0)
+                              Ui.Main.cmEdit.PerformClick()
                               Ui.Main.cmDelete.PerformClick()
                               Assert.Equal({"2,QUAL,30,4,2,12"}, Ui.Rows())
                               Ui.Main.grdTransect.Items(0).Selected = False
                               Ui.Main.cmDelete.PerformClick()
                               Ui.Main.cmInsertHere.PerformClick()
+                              Ui.Entry("3", "ABCO", "20", "5", "1", "15")
+                              Ui.Main.cmdRowEnter.PerformClick()
+                              Assert.Equal({"2,QUAL,30,4,2,12", "3,ABCO,20,5,1,15"}, Ui.Rows())
                           End Sub, MsgBoxResult.Ok, MsgBoxResult.Ok, MsgBoxResult.Ok)
         Assert.Equal({"Delete Selected Item?", "Item Not Selected", "Item Not Selected"}, seen.ToArray())
     End Sub
@@ -88,6 +95,9 @@ Public Class GridTests
                    Ui.Entry("7", "", "", "", "", "")
                    Ui.Raise(Ui.Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(0))
                    Assert.Equal("8", Ui.Main.txtEntryPNT.Text)
+                   Ui.Main.txtEntryPNT.Text = "x"
+                   Ui.Raise(Ui.Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(0))
+                   Assert.Equal("x", Ui.Main.txtEntryPNT.Text)
                    Ui.Raise(Ui.Main.grdTransect, "OnColumnClick", New ColumnClickEventArgs(1))
                    Assert.True(Global.TIApp.My.MyProject.Forms.frmPlotSpList.Visible)
                    Global.TIApp.My.MyProject.Forms.frmPlotSpList.MenuCancel.PerformClick()
@@ -137,6 +147,9 @@ Public Class GridTests
                    Assert.Equal({"12,PIPO,20,5,1,15", "13,FWD,1,0,6,", "13,FWD,10,0,6,", "13,FWD,100,0,6,", "13,CWD,,0,7,", "13,PRO,,0,8,"}, Ui.Rows())
                    SelectOnly(4)
                    Assert.Equal("13,CWD,,0,7,", Ui.Boxes())
-               End Sub, MsgBoxResult.No, MsgBoxResult.Yes)
+                   AddRows({"", "ROCK", "", "", "5", ""})
+                   Ui.Main.menuUtil_FuelProfiles.PerformClick()
+                   Assert.Equal(7, Ui.Main.grdTransect.Items.Count)
+               End Sub, MsgBoxResult.No, MsgBoxResult.Yes, MsgBoxResult.No)
     End Sub
 End Class

@@ -19,6 +19,7 @@ Public Class RuleTests
     Public Sub SpeciesCheckedAgainstListOrRangeWhenNoList()
         Dim seen = Ui.Run(Sub()
                               Assert.Equal(-9, fValSpecies("ZZZ", 0, 1000))
+                              Assert.Equal(-9, fValSpecies("-", 0, 1000))
                               Assert.Equal(42, fValSpecies("42", 0, 1000))
                               Assert.Equal(-1, fValSpecies("2000", 0, 1000))
                           End Sub, MsgBoxResult.No, MsgBoxResult.Ok)
@@ -76,7 +77,8 @@ Public Class RuleTests
                               ' 9 passes for all; blank for none.
                               Assert.True(fValCrownPosition("9", 20))
                               Assert.False(fValCrownPosition("", 1))
-                          End Sub, Enumerable.Repeat(Of Object)(MsgBoxResult.Ok, 9).ToArray())
+                              Assert.False(fValCrownPosition("-", 1))
+                          End Sub, Enumerable.Repeat(Of Object)(MsgBoxResult.Ok, 10).ToArray())
         Assert.Equal("Entering Trace Element CP = 0 ", seen(2))
         Assert.Equal("Valid CP Values for CWD:[5,7] 6", seen(5))
     End Sub
@@ -124,7 +126,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub ParameterFileGrowsForLargeCodeAndUsesDefaultGroup()
-        Dim file As String = Ui.WriteFile(Dir, "big.dat", "1111", "0750 Picea abies    PIAB   C", "0003 Abies alba     ABAL   C")
+        Dim file As String = Ui.WriteFile(Dir, "big.dat", "1111", "0750 Picea abies    PIAB   C", "0003 Abies alba     ABAL   C", "")
         Dim seen = Ui.Run(Sub()
                               Assert.True(fLoadParameterFile())
                               Assert.Equal({"Species"}, gsaSpeciesGroup)
@@ -133,6 +135,14 @@ Public Class RuleTests
                               Assert.Equal({3, 750}, group.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
                           End Sub, file, MsgBoxResult.Ok)
         Assert.Equal("Loaded 1 Groups and 750Species", seen(1))
+        file = Ui.WriteFile(Dir, "early.dat", "1111", "0003 Abies alba     ABAL   C", "G    Trees", "0001 Pinus ponderosaPIPO   C")
+        seen = Ui.Run(Sub()
+                          Assert.True(fLoadParameterFile())
+                          Dim root = Global.TIApp.My.MyProject.Forms.frmSpList.trvSpecies.Nodes(0)
+                          Assert.Equal(1, CInt(root.Nodes(0).Nodes(0).Tag))
+                          Assert.Equal(3, CInt(root.Nodes(2).Tag))
+                      End Sub, file, MsgBoxResult.Ok)
+        Assert.Equal("Loaded 2 Groups and 500Species", seen(1))
     End Sub
 
     <Fact>
@@ -143,8 +153,9 @@ Public Class RuleTests
                               Assert.Equal(150, UBound(gsPointFlagArray))
                               Assert.True(fValPoint("150", 0, 200))
                               Assert.True(fValPoint("150", 0, 200))
-                          End Sub, file, MsgBoxResult.Ok)
-        Assert.Equal("Gate", seen(1))
+                              Assert.False(fValPoint("1.2.3", 0, 200))
+                          End Sub, file, MsgBoxResult.Ok, MsgBoxResult.Ok)
+        Assert.Equal({"Gate", "Non-Numeric Point Number: 1.2.3"}, seen.Skip(1).ToArray())
     End Sub
 
     <Fact>
