@@ -1184,9 +1184,8 @@ exit1:
     ''' Rebuilds the species tree as a root "Species" node with one child per entry of
     ''' gsaSpeciesGroup, in the same order. Each species with a scientific name goes under the group
     ''' node whose position equals the index of its group name in gsaSpeciesGroup, or under the
-    ''' root when that group has no node. The node Tag
-    ''' keeps the species code, so a selected node can be mapped back to gsaSpecies. The build needs
-    ''' the species array to extend past column 0.
+    ''' root when that group has no node. The node Tag keeps the species code, so a selected node
+    ''' can be mapped back to gsaSpecies. The build needs the species array to extend past column 0.
     ''' </summary>
     Public Function fLoadSpeciesViewer2() As Boolean
         'New species list format - use TreeView
@@ -1225,8 +1224,8 @@ exit1:
             frmSpList.trvSpecies.EndUpdate()
             fLoadSpeciesViewer2 = True
             ' The group count leaves out species put straight under the root. The species count
-            ' shown is the upper bound of the code range, so it reads 500
-            ' whenever no code is larger, whatever the number of records read.
+            ' shown is the upper bound of the code range, so it reads 500 whenever no code is
+            ' larger, whatever the number of records read.
             MsgBox("Loaded " & gsaSpeciesGroup.Length & " Groups and " & UBound(gsaSpecies, 2) & "Species", MsgBoxStyle.OkOnly, "TransIn: Message")
         Else
             fLoadSpeciesViewer2 = False
