@@ -23,7 +23,7 @@ Public Class frmTransIn
         cboCanopyPos.Visible = False
         Call fLoadCanopyPosValues()
 
-        lblVersion.Text = "10.1.0"
+        lblVersion.Text = gsVersion
 
     End Sub
     Private Sub cmdSave_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
