@@ -26,7 +26,7 @@ Public Class frmTransIn
         lblVersion.Text = gsVersion
 
     End Sub
-    Private Sub cmdSave_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         'Save only Plot Data File
 
         If fSaveData() = False Then

@@ -92,7 +92,7 @@ Module modTIMain
     ''' <summary>
     ''' Shows a file picker, reads fixed-column species records into gsaSpecies, gsaSpeciesAlpha and
     ''' gsaSpeciesGroup, then rebuilds the species tree. It returns True only when
-    ''' fLoadSpeciesViewer2 succeeds; gbSpeciesLoaded follows the same result, which switches the
+    ''' fLoadSpeciesViewer succeeds; gbSpeciesLoaded follows the same result, which switches the
     ''' validators between list lookups and plain numeric ranges.
     ''' </summary>
     Public Function fLoadParameterFile() As Boolean
@@ -186,7 +186,7 @@ Module modTIMain
                     End If
                     sr.Close()
                     ' Showing and then hiding the form creates its default instance and controls,
-                    ' so trvSpecies exists before fLoadSpeciesViewer2 fills it.
+                    ' so trvSpecies exists before fLoadSpeciesViewer fills it.
                     If My.Forms.m_frmSpList Is Nothing Then
                         frmSpList.Visible = False
                         frmSpList.Show()
@@ -194,7 +194,7 @@ Module modTIMain
                     End If
                     ' The tree build decides the result, and it also fails when the species array
                     ' never grew past one column.
-                    If fLoadSpeciesViewer2() = True Then
+                    If fLoadSpeciesViewer() = True Then
                         gbSpeciesLoaded = True
                         bResult = True
                         Return bResult
@@ -531,7 +531,7 @@ Module modTIMain
         Dim values(5) As String     'count from zero
         Dim sInValue As String
 
-        Dim iCheckVal, iMaxVal As Integer
+        Dim iMinVal, iMaxVal As Integer
 
         If frmTransIn.chkValidation.Checked = True Then
             fValidateTransect = False
@@ -546,30 +546,30 @@ Module modTIMain
             For i = 0 To values.GetUpperBound(0)
                 ' The min and max come from gsaTransAttrib row i, which holds either the defaults
                 ' or the values copied by subLoadTransectSettings.
-                iCheckVal = CInt(gsaTransAttrib(i, 1))
+                iMinVal = CInt(gsaTransAttrib(i, 1))
                 iMaxVal = CInt(gsaTransAttrib(i, 2))
                 Select Case i      'Use bounds error to trap when new field added.
                     Case 0  'Fldname "Point" 1
-                        bRetVal = fValPoint(values(i), iCheckVal, iMaxVal)
+                        bRetVal = fValPoint(values(i), iMinVal, iMaxVal)
                     Case 1  'Fldname "Spec" 2
                         ' Only -1 fails; -9 (accepted but not looked up) passes, and because it is
                         ' negative the later steps use the generic rules for an unknown category.
-                        iSpIdx = fValSpecies(values(i), iCheckVal, iMaxVal)
+                        iSpIdx = fValSpecies(values(i), iMinVal, iMaxVal)
                         If iSpIdx <> -1 Then
                             bRetVal = True
                         Else
                             bRetVal = False
                         End If
                     Case 2  'Fldname "DBH" 3
-                        bRetVal = fValDBH(values(i), iSpIdx, iCheckVal, iMaxVal)
+                        bRetVal = fValDBH(values(i), iSpIdx, iMinVal, iMaxVal)
                     Case 3  'Fldname "CDFreq" 4
-                        bRetVal = fValCrownDiameter(values(i), iSpIdx, iCheckVal, iMaxVal)
+                        bRetVal = fValCrownDiameter(values(i), iSpIdx, iMinVal, iMaxVal)
                     Case 4  'Fldname "CP" 5
                         ' The layer check takes no range from gsaTransAttrib; fValCrownPosition
                         ' uses its own 0-55 range.
                         bRetVal = fValCrownPosition(values(i), iSpIdx)
                     Case 5  'Fldname "HT" 6
-                        bRetVal = fValHeight(values(i), iSpIdx, iCheckVal, iMaxVal)
+                        bRetVal = fValHeight(values(i), iSpIdx, iMinVal, iMaxVal)
                 End Select
                 ' A failure ends the loop at once, so the user sees only the first bad field.
                 If bRetVal = False Then
@@ -714,7 +714,7 @@ Module modTIMain
     ''' a value in range. A value that does not match the number pattern fails at once, but a blank
     ''' value still goes on to the model rules.
     ''' </summary>
-    Public Function fValDBH(ByVal sInputValue As String, ByVal sSpeciesIdx As Integer, _
+    Public Function fValDBH(ByVal sInputValue As String, ByVal iSpeciesIdx As Integer, _
                                 ByVal iMinDBH As Integer, ByVal iMaxDBH As Integer) As Boolean
         Dim sModel As String
         Dim sSpCode As String
@@ -726,9 +726,9 @@ Module modTIMain
 
         If (RegexObj.IsMatch(sInputValue)) Or (sInputValue = "") Then
             ' Check that number is in correct range
-            If gbSpeciesLoaded And sSpeciesIdx >= 0 Then
-                sModel = Trim(gsaSpecies(2, sSpeciesIdx))  'indicates model - C,H,B or X,V,
-                sSpCode = Trim(gsaSpecies(1, sSpeciesIdx))
+            If gbSpeciesLoaded And iSpeciesIdx >= 0 Then
+                sModel = Trim(gsaSpecies(2, iSpeciesIdx))  'indicates model - C,H,B or X,V,
+                sSpCode = Trim(gsaSpecies(1, iSpeciesIdx))
             Else
                 sModel = ""  'indicates model - C,H,B or X,V,
                 sSpCode = ""
@@ -775,7 +775,7 @@ Module modTIMain
     ''' Checks crown diameter/frequency: models C and H need a value inside the range, every other
     ''' model allows blank. A value outside the number pattern fails with its own message.
     ''' </summary>
-    Public Function fValCrownDiameter(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer, _
+    Public Function fValCrownDiameter(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer, _
                                            ByVal iMinCD As Integer, ByVal iMaxCD As Integer) As Boolean
         ' Routine to ensure that transect values are valid
         fValCrownDiameter = False
@@ -784,8 +784,8 @@ Module modTIMain
         Dim RegexObj As New Regex(gsRegExNumPattern)
         If RegexObj.IsMatch(sInputValue) = True Or sInputValue = "" Then      'Allow blank CD Value
             ' Check if in range
-            If gbSpeciesLoaded = True And sSpeciesIdx >= 0 Then
-                sModel = Trim(gsaSpecies(2, sSpeciesIdx))  'indicates model - C,H,B or X,V,
+            If gbSpeciesLoaded = True And iSpeciesIdx >= 0 Then
+                sModel = Trim(gsaSpecies(2, iSpeciesIdx))  'indicates model - C,H,B or X,V,
             Else
                 sModel = ""  'indicates model - C,H,B or X,V,
             End If
@@ -818,12 +818,12 @@ Module modTIMain
     ''' decay class 2-5. Shrub and herb codes take 3 or 4, urban codes take 5, and barren codes
     ''' depend on the abbreviation.
     ''' </summary>
-    Public Function fValCrownPosition(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer) As Boolean
+    Public Function fValCrownPosition(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer) As Boolean
         ' Routine to ensure that transect values are valid
         Dim iSC As Integer              'Secondary decay cascade
         Dim iMinCP As Integer = 0       'Default value
         Dim iMaxCP As Integer = 55      'Two digits - first and second code
-        Dim sml As Integer              'Integers used to decribe category
+        Dim iCP As Integer              'Crown position (layer) code
         Dim sCat As String              'Species category
         Dim sSpCode As String
 
@@ -833,60 +833,60 @@ Module modTIMain
         If RegexObj.IsMatch(sInputValue) = True AndAlso IsNumeric(sInputValue) Then
             ' Blank input, and text such as "-" that only looks like a number, has already failed
             ' here, so the CInt always receives a number.
-            sml = Math.Abs(CInt(sInputValue))
-            If gbSpeciesLoaded = True And sSpeciesIdx >= 0 Then
-                sCat = Trim(gsaSpecies(2, sSpeciesIdx))
-                sSpCode = Trim(gsaSpecies(1, sSpeciesIdx))
+            iCP = Math.Abs(CInt(sInputValue))
+            If gbSpeciesLoaded = True And iSpeciesIdx >= 0 Then
+                sCat = Trim(gsaSpecies(2, iSpeciesIdx))
+                sSpCode = Trim(gsaSpecies(1, iSpeciesIdx))
             Else
                 sCat = ""
                 sSpCode = ""
             End If
 
             'Check if in range
-            If sml <> 9 Then    'Plot is not null
+            If iCP <> 9 Then    'Plot is not null
                 Select Case sCat
                     Case "C", "H"   'Tree or Canopy
                         'Changed 10-06-99 for check on decay class
-                        If sml < 10 Then        'Lead code numbers are 1-3
-                            If sml >= 1 And sml <= 3 Then
+                        If iCP < 10 Then        'Lead code numbers are 1-3
+                            If iCP >= 1 And iCP <= 3 Then
                                 fValCrownPosition = True
-                            ElseIf sml = 0 Then
+                            ElseIf iCP = 0 Then
                                 MsgBox("Entering Trace Element CP = 0 ", MsgBoxStyle.OkOnly, "TransIn Notice")
                                 fValCrownPosition = True
                                 ' The jump skips straight to the end of the function; the result
                                 ' is already True, so it ends the same way as falling through.
                                 GoTo exit1
                             Else
-                                MsgBox("Valid CP for Trees: 1-3:" & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                MsgBox("Valid CP for Trees: 1-3:" & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                 fValCrownPosition = False
                             End If
-                        ElseIf sml <= 35 Then    'Lead codes for trees with decay class are 10-35
+                        ElseIf iCP <= 35 Then    'Lead codes for trees with decay class are 10-35
                             ' Str puts a leading space before the number, so Right takes the last
                             ' digit and Left of the trimmed text takes the first.
-                            iSC = CInt(Right(Str(sml), 1))
-                            sml = CInt(Left(Trim(Str(sml)), 1))
-                            If sml >= 1 And sml <= 3 And (iSC >= 2 And iSC <= 5) Then
+                            iSC = CInt(Right(Str(iCP), 1))
+                            iCP = CInt(Left(Trim(Str(iCP)), 1))
+                            If iCP >= 1 And iCP <= 3 And (iSC >= 2 And iSC <= 5) Then
                                 fValCrownPosition = True
                             Else
-                                MsgBox("Valid CP for Trees are: 1-3 with Decay Class 2-5" & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                MsgBox("Valid CP for Trees are: 1-3 with Decay Class 2-5" & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                 fValCrownPosition = False
                             End If
                         Else
-                            MsgBox("Valid CP for Trees are: 1-3 with Decay Class 2-5" & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                            MsgBox("Valid CP for Trees are: 1-3 with Decay Class 2-5" & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                             fValCrownPosition = False
                         End If      'End of tree code checks
                     Case "S", "G", "F", "A"    'Shrub or herbaceous
                         ' Shrub and herbaceous categories S, G, F and A accept layer 3 or 4 only,
                         ' plus 0 as a trace entry.
-                        If sml >= 3 And sml <= 4 Then
+                        If iCP >= 3 And iCP <= 4 Then
                             'CrownPos valid for herbaceous
                             fValCrownPosition = True
-                        ElseIf sml = 0 Then
+                        ElseIf iCP = 0 Then
                             MsgBox("Entering Trace Element CP = 0 ", MsgBoxStyle.OkOnly, "TransIn Notice")
                             fValCrownPosition = True
                             GoTo exit1
                         Else     'Invalid value
-                            MsgBox("Valid CP Range for Shrub and Herbaceous:[3,4] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                            MsgBox("Valid CP Range for Shrub and Herbaceous:[3,4] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                             fValCrownPosition = False
                         End If  'End of CP code check for shrub/herb
                     ' Barren rules depend on the abbreviation in gsaSpecies row 1: FWD takes 5 or
@@ -895,49 +895,49 @@ Module modTIMain
                     Case "B"    'Used to be X or T, AB
                         Select Case Trim(sSpCode)
                             Case "FWD"
-                                If sml >= 5 And sml <= 6 Then
+                                If iCP >= 5 And iCP <= 6 Then
                                     'Additional checks required for trees and downwood
                                     fValCrownPosition = True
                                 Else
-                                    MsgBox("Valid CP Range for FWD:[5,6] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                    MsgBox("Valid CP Range for FWD:[5,6] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                     fValCrownPosition = False
                                 End If
                             Case "CWD"
-                                If sml = 5 Or sml = 7 Or (sml >= 51 And sml <= 55) Then
+                                If iCP = 5 Or iCP = 7 Or (iCP >= 51 And iCP <= 55) Then
                                     'Additional checks required for trees and downwood
                                     fValCrownPosition = True
                                 Else
-                                    MsgBox("Valid CP Values for CWD:[5,7] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                    MsgBox("Valid CP Values for CWD:[5,7] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                     fValCrownPosition = False
                                 End If
                             ' Both "Pro" and "PRO" are listed because the abbreviation is compared
                             ' case-sensitively here.
                             Case "LIT", "Pro", "PRO"
-                                If sml = 5 Or sml = 8 Then
+                                If iCP = 5 Or iCP = 8 Then
                                     'Additional checks required for trees and downwood
                                     fValCrownPosition = True
                                 Else
-                                    MsgBox("Valid CP Values for LIT:[5,8] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                    MsgBox("Valid CP Values for LIT:[5,8] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                     fValCrownPosition = False
                                 End If
                             Case Else   'Barren
-                                If sml = 5 Or sml = 0 Then
+                                If iCP = 5 Or iCP = 0 Then
                                     'Additional checks required for trees and downwood
                                     fValCrownPosition = True
                                 Else
-                                    MsgBox("Valid CP for Barren:[5] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                                    MsgBox("Valid CP for Barren:[5] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                                     fValCrownPosition = False
                                 End If
                         End Select
                     Case "U"
-                        If sml = 5 Then
+                        If iCP = 5 Then
                             fValCrownPosition = True
-                        ElseIf sml = 0 Then
+                        ElseIf iCP = 0 Then
                             MsgBox("Entering Trace Element CP = 0 ", MsgBoxStyle.OkOnly, "TransIn Notice")
                             fValCrownPosition = True
                             GoTo exit1
                         Else
-                            MsgBox("Valid CP Values for Urban Codes:[5] " & sml, MsgBoxStyle.OkOnly, "TransIn Error")
+                            MsgBox("Valid CP Values for Urban Codes:[5] " & iCP, MsgBoxStyle.OkOnly, "TransIn Error")
                             fValCrownPosition = False
                         End If
                     Case Else
@@ -966,7 +966,7 @@ exit1:
     ''' Checks height: models C and H need a value inside the range, every other model allows blank.
     ''' A value outside the number pattern fails with its own message.
     ''' </summary>
-    Public Function fValHeight(ByRef sInputValue As String, ByRef sSpeciesIdx As Integer, _
+    Public Function fValHeight(ByRef sInputValue As String, ByRef iSpeciesIdx As Integer, _
                                    ByVal iMinHT As Integer, ByVal iMaxHT As Integer) As Boolean
         ' Routine to ensure that transect values are valid
         fValHeight = False
@@ -975,8 +975,8 @@ exit1:
         Dim RegexObj As New Regex(gsRegExNumPattern)
         If RegexObj.IsMatch(sInputValue) = True Or sInputValue = "" Then      'Allow blank Value
             ' Check if in range
-            If gbSpeciesLoaded = True And sSpeciesIdx >= 0 Then
-                sCat = Trim(gsaSpecies(2, sSpeciesIdx))
+            If gbSpeciesLoaded = True And iSpeciesIdx >= 0 Then
+                sCat = Trim(gsaSpecies(2, iSpeciesIdx))
             Else
                 sCat = ""
             End If
@@ -1187,7 +1187,7 @@ exit1:
     ''' root when that group has no node. The node Tag keeps the species code, so a selected node
     ''' can be mapped back to gsaSpecies. The build needs the species array to extend past column 0.
     ''' </summary>
-    Public Function fLoadSpeciesViewer2() As Boolean
+    Public Function fLoadSpeciesViewer() As Boolean
         'New species list format - use TreeView
         Dim j As Integer
         Dim sGroupName As String
@@ -1222,13 +1222,13 @@ exit1:
             'Add item to the treeview
             frmSpList.trvSpecies.Nodes.Add(objParent)
             frmSpList.trvSpecies.EndUpdate()
-            fLoadSpeciesViewer2 = True
+            fLoadSpeciesViewer = True
             ' The group count leaves out species put straight under the root. The species count
             ' shown is the upper bound of the code range, so it reads 500 whenever no code is
             ' larger, whatever the number of records read.
             MsgBox("Loaded " & gsaSpeciesGroup.Length & " Groups and " & UBound(gsaSpecies, 2) & "Species", MsgBoxStyle.OkOnly, "TransIn: Message")
         Else
-            fLoadSpeciesViewer2 = False
+            fLoadSpeciesViewer = False
             MsgBox("No Species Codes Loaded into Help - Parameter File Error", MsgBoxStyle.OkOnly, "TransIn: Warning")
         End If
     End Function
