@@ -73,7 +73,7 @@ Public Class frmTransIn
         If lci.Count > 0 Then
             ' The row the user clicked is captured before any pending edit is written. The entry
             ' boxes are then filled from this row, not from the row being edited.
-            lviGrid = grdTransect.Items.Item(CInt(lci.Item(0)))
+            lviGrid = grdTransect.Items.Item(lci.Item(0))
 
             ' If an edit was pending when another row is clicked, it is committed to gEditRow, the
             ' row chosen when editing began. It does not go to the newly clicked row.
@@ -103,8 +103,6 @@ Public Class frmTransIn
     End Sub
 
     Private Sub cmdRowEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRowEnter.Click
-        Dim lviTrnscts As New ListViewItem
-
         If cmdRowEnter.Text = "E" Then
             '   EDIT TRANSECT DATA
             'validate data
@@ -229,8 +227,6 @@ Public Class frmTransIn
     End Sub
     Private Sub cmInsertHere_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmInsertHere.Click
         'insert Blank Row at selected location
-        Dim lviTransect As New ListViewItem
-
         Dim lci As System.Windows.Forms.ListView.SelectedIndexCollection = grdTransect.SelectedIndices
 
         Dim insertHere As Integer
@@ -349,7 +345,6 @@ Public Class frmTransIn
 
     Private Sub MenuTransInHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_TransInHelp.Click
         'This uses the On Line Help Index File to bring up help
-        Dim I As Integer
         Dim sHelpPath As String
         Dim sMsg As String
 
@@ -364,7 +359,7 @@ Public Class frmTransIn
                 ' The browser path is rooted at the current drive's \Windows folder. The page path
                 ' is appended after the quoted executable.
                 Dim sApplication As String = """\Windows\iexplore.exe"" " & sMsg
-                I = Shell(sApplication, AppWinStyle.NormalFocus)
+                Shell(sApplication, AppWinStyle.NormalFocus)
             Else
                 MsgBox("Sorry, help file not found in: " & sHelpPath, , "TransIn Help")
             End If
@@ -374,7 +369,6 @@ Public Class frmTransIn
     End Sub
     Private Sub MenuFieldProc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp_FieldProc.Click
         'This uses Internet Explorer to bring up help
-        Dim I As Integer
         Dim sHelpPath As String
         Dim sMsg As String
 
@@ -387,7 +381,7 @@ Public Class frmTransIn
         Try
             If System.IO.File.Exists(sMsg) Then
                 Dim sApplication As String = """\Windows\iexplore.exe"" " & sMsg
-                I = Shell(sApplication, AppWinStyle.NormalFocus)
+                Shell(sApplication, AppWinStyle.NormalFocus)
             Else
                 MsgBox("Sorry, help file not found in: " & sHelpPath, , "TransIn Help")
             End If

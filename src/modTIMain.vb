@@ -234,9 +234,6 @@ Module modTIMain
         Dim sCaption As String
         Dim iColIdx As Integer
 
-        Dim sLabelLen As String
-        Dim iLabelLen As Integer
-        Dim sLabelTag As String
         Dim iLabelTag As Integer
 
         Dim bResult As Boolean = False
@@ -529,7 +526,6 @@ Module modTIMain
         Dim iSpIdx As Integer
         Dim i As Integer
         Dim values(5) As String     'count from zero
-        Dim sInValue As String
 
         Dim iMinVal, iMaxVal As Integer
 
@@ -541,7 +537,6 @@ Module modTIMain
             values(3) = Trim(frmTransIn.txtEntryCD.Text)
             values(4) = Trim(frmTransIn.txtEntryCP.Text)
             values(5) = Trim(frmTransIn.txtEntryHght.Text)
-            sInValue = ""       'Placeholder since no values can be blank
             ' Loop through transect values - get min/max values
             For i = 0 To values.GetUpperBound(0)
                 ' The min and max come from gsaTransAttrib row i, which holds either the defaults
@@ -1202,7 +1197,6 @@ exit1:
             objParent = New TreeNode("Species")
             ' Add second-level group nodes
             For Each sGroupName In gsaSpeciesGroup
-                objChild = New TreeNode(sGroupName)
                 objParent.Nodes.Add(sGroupName)
             Next
             'Loop through species list and add entries under groupnames
@@ -1239,7 +1233,7 @@ exit1:
     ''' </summary>
     Public Function fAddRow() As Boolean
         ' This function adds a list item from the 6 text boxes (PNT,SP,DBH...HT)
-        Dim newItem As ListViewItem = New ListViewItem()
+        Dim newItem As ListViewItem
         fAddRow = False
         newItem = New ListViewItem(Trim(frmTransIn.txtEntryPNT.Text))
         newItem.SubItems.Add(Trim(frmTransIn.txtEntrySP.Text))
@@ -1257,7 +1251,7 @@ exit1:
     ''' </summary>
     Public Function fInsertRow(ByVal iEditItem As Integer) As Boolean
         ' This function ISN' IT USED - USE fReplaceRow instead - LEAVE TO PRESERVER ORIGINAL CODE
-        Dim newItem As ListViewItem = New ListViewItem()
+        Dim newItem As ListViewItem
         fInsertRow = False
         If iEditItem >= 0 Then
             newItem = New ListViewItem(frmTransIn.txtEntryPNT.Text)
@@ -1282,7 +1276,7 @@ exit1:
     Public Function fReplaceRow(ByVal iEditItem As Integer) As Boolean
         'This function takes the values in the transect data entry boxes and inserts it into a new
         'row before deleting the current row at index the value iEditItem
-        Dim newItem As ListViewItem = New ListViewItem()
+        Dim newItem As ListViewItem
         Dim selectItem As ListViewItem
         fReplaceRow = False
         If iEditItem >= 0 And iEditItem < frmTransIn.grdTransect.Items.Count Then
@@ -1416,7 +1410,7 @@ exit1:
         If sCSVString IsNot Nothing Then
             Dim sStr As String = sCSVString.Trim
             If sStr.Length > 0 Then
-                sCSVItems = sStr.Split(CType(",", Char))
+                sCSVItems = sStr.Split(","c)
                 If ItemIndex <= sCSVItems.GetUpperBound(0) Then
                     fParseString = sCSVItems(ItemIndex).Trim
                 End If
@@ -1440,7 +1434,7 @@ exit1:
         Dim sCommentStr As String
         Dim sLine As String
         Dim iHeadQty As Integer
-        Dim newItem As ListViewItem = New ListViewItem()
+        Dim newItem As ListViewItem
         Dim sKey As String
         Dim strData As String
 
@@ -1475,7 +1469,6 @@ exit1:
                         End If
                     Loop
                     ' Read Transect datalines
-                    newItem.SubItems.Clear()
                     sLine = sr.ReadLine
                     Do While Not sLine.ToLower.StartsWith(":comment")
                         ' Blank lines and lines of exactly ",,,," are left out of the grid.
@@ -1590,7 +1583,6 @@ exit1:
         Dim itmColl As ListView.ListViewItemCollection
         Dim Item As ListViewItem
         Dim itemindex As Short
-        Dim stabControl As TabControl
         Dim ctrlObject As Control
         Dim txtObject As TextBox
         Dim cboObject As ComboBox
@@ -1606,7 +1598,6 @@ exit1:
             ' included.
             subLoadControlArray(frmTransIn)
 
-            stabControl = frmTransIn.TabControl
             For Each ctrlObject In colHeaderControls
                 If TypeOf ctrlObject Is TextBox Then
                     txtObject = CType(ctrlObject, TextBox)
