@@ -8,12 +8,12 @@ Public Class frmSpList
 
     ' Set txtEntrySP, cp and dbh values based on selection from the treeview
     Private Sub subSetSpecies()
-        Dim lngCode As Object
+        Dim objCode As Object
 
-        lngCode = Me.trvSpecies.SelectedNode.Tag
+        objCode = Me.trvSpecies.SelectedNode.Tag
         ' The Tag is converted through its text, so a Tag that is not a whole number makes CInt
         ' throw.
-        Dim strSPAlpha As String = gsaSpeciesAlpha(CInt(lngCode.ToString))
+        Dim strSPAlpha As String = gsaSpeciesAlpha(CInt(objCode.ToString))
 
         ' StrComp returns 1 only when the code sorts after the empty string, so an empty or
         ' Nothing code leaves the entry form unchanged.
@@ -22,7 +22,7 @@ Public Class frmSpList
             frmTransIn.txtEntryDBH.Text = ""
             frmTransIn.txtEntryCD.Text = ""
 
-            Dim strProcType As String = gsaSpecies(2, CInt(lngCode.ToString))
+            Dim strProcType As String = gsaSpecies(2, CInt(objCode.ToString))
             ' C or H set CP to 1, S sets it to 3, G, F or A set it to 4, and B or any other code
             ' sets it to 5; focus goes to the field still to be filled.
             Select Case strProcType
